@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' the expected value, or, for some boxes, when the key merely exists. All keys are opened
     ''' first, and every checkbox is set afterwards in one pass further down.
     ''' </summary>
-    Private Sub Form1_Load(sender As Object, e As EventArgs)
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The rights check comes before any registry key is opened, so the warning is the first
         ' thing a user without administrator rights sees.
