@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' keys. Both lists must name the same classes, or unchecking leaves keys behind or fails on a
     ''' class that was never written.
     ''' </summary>
-    Private Sub CheckBox19_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox19_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox19.CheckedChanged
         If CheckBox19.Checked = True Then
 
             Dim regkey As RegistryKey
@@ -152,7 +152,7 @@ Partial Public Class Form1
     ''' Handles "run as administrator": it adds or deletes runas under bat, exe, cmd, cpl and msc
     ''' classes. This set differs from CheckBox19's, which has Msi.Package but no cplfile.
     ''' </summary>
-    Private Sub CheckBox20_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox20_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox20.CheckedChanged
         If CheckBox20.Checked = True Then
             Dim regkey As RegistryKey
             'バッチファイルから管理者として起動
@@ -249,7 +249,7 @@ Partial Public Class Form1
     ''' Registers a context-menu shell extension for five classes. The default value of each
     ''' Compatibility key is the handler's CLSID.
     ''' </summary>
-    Private Sub CheckBox21_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub CheckBox21_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox21.CheckedChanged
         If CheckBox21.Checked = True Then
 
             Dim regkey As RegistryKey

@@ -393,4 +393,473 @@ Partial Public Class Form1
 			regkey.Close()
 		End If
 	End Sub
+
+	'シャットダウン
+	Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+		If CheckBox1.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\Shutdown\command")
+			regkey.SetValue("", "shutdown.exe -s -t 00")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\Shutdown", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\Shutdown")
+			regkey.Close()
+		End If
+	End Sub
+
+	'再起動
+	Private Sub CheckBox2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+		If CheckBox2.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\Restart\command")
+			regkey.SetValue("", "shutdown.exe -r -t 00")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\Restart", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\Restart")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ログオフ
+	Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
+		If CheckBox3.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\Logoff\command")
+			regkey.SetValue("", "shutdown.exe -l")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\Logoff", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\Logoff")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ロック
+	Private Sub CheckBox4_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
+		If CheckBox4.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\Lock\command")
+			regkey.SetValue("", "Rundll32.exe User32.dll,LockWorkStation")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\Lock", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\Lock")
+			regkey.Close()
+		End If
+	End Sub
+
+	'休止状態
+	Private Sub CheckBox5_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
+		If CheckBox5.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\Hibernate\command")
+			regkey.SetValue("", "rundll32.exe PowrProf.dll,SetSuspendState")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\Hibernate", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\Hibernate")
+			regkey.Close()
+		End If
+	End Sub
+
+	'プログラムから開く
+	Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
+		If CheckBox6.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("*\shellex\ContextMenuHandlers\Open With")
+			regkey.SetValue("", "{09799AFB-AD67-11d1-ABCD-00C04FC30936}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("*\shellex\ContextMenuHandlers\Open With", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("*\shellex\ContextMenuHandlers\Open With")
+			regkey.Close()
+		End If
+	End Sub
+
+	'共有
+	Private Sub CheckBox7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
+		If CheckBox7.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("*\shellex\ContextMenuHandlers\Sharing")
+			regkey.SetValue("", "{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.CreateSubKey("Drive\shellex\ContextMenuHandlers\Sharing")
+			regkey.SetValue("", "{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\shellex\ContextMenuHandlers\Sharing")
+			regkey.SetValue("", "{f81e9010-6ea4-11ce-a7ff-00aa003ca9f6}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("*\shellex\ContextMenuHandlers\Sharing", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("*\shellex\ContextMenuHandlers\Sharing")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.OpenSubKey("Drive\shellex\ContextMenuHandlers\Sharing", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Drive\shellex\ContextMenuHandlers\Sharing")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\shellex\ContextMenuHandlers\Sharing", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\shellex\ContextMenuHandlers\Sharing")
+			regkey.Close()
+		End If
+	End Sub
+
+	'以前のバージョンの復元
+	Private Sub CheckBox8_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox8.CheckedChanged
+		If CheckBox8.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ライブラリに追加
+	Private Sub CheckBox9_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
+		If CheckBox9.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Folder\ShellEx\ContextMenuHandlers\Library Location")
+			regkey.SetValue("", "{3dad6c5d-2167-4cae-9914-f99e41c12cfa}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Folder\ShellEx\ContextMenuHandlers\Library Location", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Folder\ShellEx\ContextMenuHandlers\Library Location")
+			regkey.Close()
+		End If
+	End Sub
+
+	'送る
+	Private Sub CheckBox10_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
+		If CheckBox10.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\SendTo")
+			regkey.SetValue("", "{7BA4C740-9E81-11CF-99D3-00AA004AE837}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\SendTo", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shellex\ContextMenuHandlers\SendTo")
+			regkey.Close()
+		End If
+	End Sub
+
+	'タスクバーに表示する
+	Private Sub CheckBox11_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
+		If CheckBox11.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("*\shellex\ContextMenuHandlers\{90AA3A4E-1CBA-4233-B8BB-535773D48449}")
+			regkey.SetValue("", "Taskband Pin")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("*\shellex\ContextMenuHandlers\{90AA3A4E-1CBA-4233-B8BB-535773D48449}", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("*\shellex\ContextMenuHandlers\{90AA3A4E-1CBA-4233-B8BB-535773D48449}")
+			regkey.Close()
+		End If
+	End Sub
+
+	'スタートメニューに表示する
+	Private Sub CheckBox12_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
+		If CheckBox12.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("*\shellex\ContextMenuHandlers\{a2a9545d-a0c2-42b4-9708-a0b2badd77c8}")
+			regkey.SetValue("", "Start Menu Pin")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("*\shellex\ContextMenuHandlers\{a2a9545d-a0c2-42b4-9708-a0b2badd77c8}", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("*\shellex\ContextMenuHandlers\{a2a9545d-a0c2-42b4-9708-a0b2badd77c8}")
+			regkey.Close()
+		End If
+	End Sub
+
+	'パスとしてコピー
+	Private Sub CheckBox13_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
+		If CheckBox13.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\CopyAsPathMenu")
+			regkey.SetValue("", "{f3d06e7c-1e45-4a26-847e-f9fcdee59be0}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\CopyAsPathMenu", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shellex\ContextMenuHandlers\CopyAsPathMenu")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新しいプロセスで開く
+	Private Sub CheckBox14_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox14.CheckedChanged
+		If CheckBox14.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Folder\shell\opennewprocess")
+			regkey.SetValue("ExplorerHost", "{ceff45ee-c862-41de-aee2-a022c81eda92}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Folder\shell\opennewprocess", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Folder\shell\opennewprocess")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新しいウィンドウで開く
+	Private Sub CheckBox15_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox15.CheckedChanged
+		If CheckBox15.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Folder\shell\opennewwindow\command")
+			regkey.SetValue("DelegateExecute", "{11dbb47c-a525-400b-9e80-a54615a090c0}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Folder\shell\opennewwindow", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Folder\shell\opennewwindow")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成
+	Private Sub CheckBox16_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox16.CheckedChanged
+		If CheckBox16.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shellex\ContextMenuHandlers\New")
+			regkey.SetValue("", "{D969A300-E7FF-11d0-A93B-00A0C90F2719}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shellex\ContextMenuHandlers\New", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shellex\ContextMenuHandlers\New")
+			regkey.Close()
+		End If
+	End Sub
+
+	'コマンドウィンドウをここで開く
+	Private Sub CheckBox17_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox17.CheckedChanged
+		If CheckBox17.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\shell\cmd")
+			regkey.SetValue("", "@shell32.dll,-8506")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\cmd")
+			regkey.SetValue("", "@shell32.dll,-8506")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.CreateSubKey("Drive\shell\cmd")
+			regkey.SetValue("", "@shell32.dll,-8506")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\shell\cmd", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\shell\cmd")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.OpenSubKey("Directory\Background\shell\cmd", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Directory\Background\shell\cmd")
+			regkey.Close()
+			regkey = Registry.ClassesRoot.OpenSubKey("Drive\shell\cmd", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Drive\shell\cmd")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ファイルの場所を開く、フォルダーの場所を開く
+	Private Sub CheckBox18_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox18.CheckedChanged
+		If CheckBox18.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("lnkfile\shellex\ContextMenuHandlers\OpenContainingFolderMenu")
+			regkey.SetValue("", "{37ea3a21-7493-4208-a011-7f9ea79ce9f5}")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("lnkfile\shellex\ContextMenuHandlers\OpenContainingFolderMenu", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("lnkfile\shellex\ContextMenuHandlers\OpenContainingFolderMenu")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->ライブラリ
+	Private Sub CheckBox27_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox27.CheckedChanged
+		If CheckBox27.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".library-ms\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".library-ms\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".library-ms\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->フォルダー
+	Private Sub CheckBox28_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox28.CheckedChanged
+		If CheckBox28.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Folder\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Folder\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Folder\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->ショートカット
+	Private Sub CheckBox29_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox29.CheckedChanged
+		If CheckBox29.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".lnk\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".lnk\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".lnk\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->連絡先
+	Private Sub CheckBox30_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox30.CheckedChanged
+		If CheckBox30.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".contact\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".contact\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".contact\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->ブリーフケース
+	Private Sub CheckBox31_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox31.CheckedChanged
+		If CheckBox31.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("Briefcase\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("Briefcase\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("Briefcase\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->Journal ドキュメント
+	Private Sub CheckBox32_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox32.CheckedChanged
+		If CheckBox32.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".jnt\jntfile\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".jnt\jntfile\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".jnt\jntfile\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->テキスト文書
+	Private Sub CheckBox33_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox33.CheckedChanged
+		If CheckBox33.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".txt\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".txt\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".txt\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->ビットマップ イメージ
+	Private Sub CheckBox34_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox34.CheckedChanged
+		If CheckBox34.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".bmp\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".bmp\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".bmp\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'新規作成->圧縮 (zip 形式) フォルダー
+	Private Sub CheckBox35_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox35.CheckedChanged
+		If CheckBox35.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey(".zip\CompressedFolder\ShellNew")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey(".zip\CompressedFolder\ShellNew", True)
+			Registry.ClassesRoot.DeleteSubKeyTree(".zip\CompressedFolder\ShellNew")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ファイル等を上の階層に移動
+	Private Sub CheckBox36_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox36.CheckedChanged
+		If CheckBox36.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shell\Moveup")
+			regkey.SetValue("", "ファイル等を上の階層に移動")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shell\Moveup", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shell\Moveup")
+			regkey.Close()
+		End If
+	End Sub
+
+	'ファイル等を上の階層にコピー
+	Private Sub CheckBox37_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox37.CheckedChanged
+		If CheckBox37.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shell\Copyup")
+			regkey.SetValue("", "ファイル等を上の階層にコピー")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shell\Copyup", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shell\Copyup")
+			regkey.Close()
+		End If
+	End Sub
+
+	'すべて選択
+	Private Sub CheckBox38_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox38.CheckedChanged
+		If CheckBox38.Checked = True Then
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shell\selectall")
+			regkey.SetValue("", "すべて選択(&A)")
+			regkey.Close()
+		Else
+			Dim regkey As RegistryKey
+			regkey = Registry.ClassesRoot.OpenSubKey("AllFilesystemObjects\shell\selectall", True)
+			Registry.ClassesRoot.DeleteSubKeyTree("AllFilesystemObjects\shell\selectall")
+			regkey.Close()
+		End If
+	End Sub
 End Class
