@@ -35,9 +35,47 @@ Partial Public Class Form1
     'アバウトボックス表示
     '================================================
     Private Sub ToolStripMenuItem_Click(ByVal sender As System.Object, _
-                                        ByVal e As System.EventArgs)
+                                        ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click
         ' Show is modeless, so the settings window stays usable while the about box is open.
         Call My.Forms.AboutBox1.Show()
+    End Sub
+
+    '================================================
+    '自動カスタマイズ
+    '================================================
+    Private Sub Button1_Click(ByVal sender As System.Object, _
+                              ByVal e As System.EventArgs) Handles Button1.Click
+        ' Each box's own CheckedChanged handler writes its entry.
+        Call SetChecked(GroupBox1, True)
+        Call SetChecked(GroupBox2, True)
+        Call SetChecked(GroupBox3, True)
+    End Sub
+
+    '================================================
+    '元に戻す
+    '================================================
+    Private Sub Button2_Click(ByVal sender As System.Object, _
+                              ByVal e As System.EventArgs) Handles Button2.Click
+        ' Windows shows the 基本項目 and 新規作成 entries and none of the 追加項目.
+        Call SetChecked(GroupBox2, True)
+        Call SetChecked(GroupBox3, True)
+        Call SetChecked(GroupBox1, False)
+    End Sub
+
+    '================================================
+    '閉じる
+    '================================================
+    Private Sub Button3_Click(ByVal sender As System.Object, _
+                              ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+
+    Private Sub SetChecked(ByVal group As GroupBox, ByVal value As Boolean)
+        For Each item As Control In group.Controls
+            If TypeOf item Is CheckBox Then
+                DirectCast(item, CheckBox).Checked = value
+            End If
+        Next
     End Sub
 
 End Class
