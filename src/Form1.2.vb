@@ -226,9 +226,8 @@ Partial Public Class Form1
         Dim library_Value As String = Nothing
 
 
-        ' CheckBox8 is written here and again just below, and the two results are not combined.
-        ' Whatever this block sets is always overwritten, so the box ends up tracking only the
-        ' Directory key held in security_dir.
+        ' CheckBox8 is written here and again just below. The second block keeps the box ticked
+        ' when either the AllFilesystemObjects key or the Directory key exists.
         If security IsNot Nothing Then
             CheckBox8.Checked = True
         Else
@@ -236,7 +235,7 @@ Partial Public Class Form1
         End If
 
         'HKEY_CLASSES_ROOT\Directory\shellex\ContextMenuHandlers\{596AB062-B4D2-4215-9F74-E9109B0A8153}
-        If security_dir IsNot Nothing Then
+        If security_dir IsNot Nothing OrElse security IsNot Nothing Then
             CheckBox8.Checked = True
         Else
             CheckBox8.Checked = False
