@@ -1003,6 +1003,26 @@ Partial Public Class Form1
         End If
 
 
+        '--------------
+        ' サブキーを閉じる
+        '--------------
+        For Each subKey As RegistryKey In {reg, restart, logoff, lock, hibernate, open_with,
+            sharing_file, sharing_drive, sharing_folder, security, security_dir, library,
+            sendto_all_file, add_to_zip_file, giveAccessPropSheet, CopyAll_ContextMenuHandlers,
+            opennewprocess, opennewwindow, shellex_New, cmd_Directory_shell,
+            cmd_Directory_Background_shell, cmd_Drive_shell, OpenContainingFolderMenu,
+            runasuser_batfile, runasuser_cmdfile, runasuser_exefile, runasuser_mscfile,
+            runasuser_mis_pkg, runas_bat, runas_exe, runas_cmd, runas_cpl, runas_msc,
+            Make_Captiblity_exe, Make_Captiblity_bat, Make_Captiblity_cmd, Make_Captiblity_lnk,
+            Make_Captiblity_Mis_Pkg, desktop_bmp, desktop_dib, desktop_gif, desktop_jfif,
+            desktop_jpe, desktop_jpeg, desktop_jpg, desktop_png, desktop_tif, desktop_tiff,
+            desktop_wdp, TrashCan, UserFolder, CopyTo, MoveTo, Library_ms, Folder_ShellNew,
+            shortcut_ShellNew, contact_ShellNew, briefcase_ShellNew, jntfile_ShellNew,
+            TXTfile_ShellNew, BMPfile_ShellNew, ZipFolder_shellNew, Moveup_shell, Copyup_shell,
+            selectall_value}
+            If subKey IsNot Nothing Then subKey.Close()
+        Next
+
         ' Checkboxes that depend on a value are only written when that value was read. If the key
         ' or value is absent, the box keeps whatever the designer or an earlier block gave it. The
         ' existence checks for CheckBox8 and for CheckBox27 to CheckBox35 are different: they set
