@@ -116,33 +116,33 @@ Partial Public Class Form1
             'バッチファイルからユーザー権限で起動
             regkey = Registry.ClassesRoot.OpenSubKey("batfile\shell\runasuser", True)
             ' DeleteSubKeyTree also removes the command subkey, which clears every value written
-            ' in the checked branch. The key must already exist. Otherwise DeleteSubKeyTree
-            ' throws, and the file types after it are left untouched.
-            Registry.ClassesRoot.DeleteSubKeyTree("batfile\shell\runasuser")
-            regkey.Close()
+            ' in the checked branch. A key that is already missing is skipped, so the file types
+            ' after it are still cleared.
+            Registry.ClassesRoot.DeleteSubKeyTree("batfile\shell\runasuser", False)
+            If regkey IsNot Nothing Then regkey.Close()
 
             'コマンドプロンプトファイルからユーザー権限で起動
             regkey = Registry.ClassesRoot.OpenSubKey("cmdfile\shell\runasuser", True)
-            Registry.ClassesRoot.DeleteSubKeyTree("cmdfile\shell\runasuser")
-            regkey.Close()
+            Registry.ClassesRoot.DeleteSubKeyTree("cmdfile\shell\runasuser", False)
+            If regkey IsNot Nothing Then regkey.Close()
 
             '実行ファイルからユーザー権限で起動
             regkey = Registry.ClassesRoot.OpenSubKey("exefile\shell\runasuser", True)
-            Registry.ClassesRoot.DeleteSubKeyTree("exefile\shell\runasuser")
-            regkey.Close()
+            Registry.ClassesRoot.DeleteSubKeyTree("exefile\shell\runasuser", False)
+            If regkey IsNot Nothing Then regkey.Close()
 
             'コントロールパネルファイルからユーザー権限で起動
             regkey = Registry.ClassesRoot.OpenSubKey("mscfile\shell\runasuser", True)
-            Registry.ClassesRoot.DeleteSubKeyTree("mscfile\shell\runasuser")
-            regkey.Close()
+            Registry.ClassesRoot.DeleteSubKeyTree("mscfile\shell\runasuser", False)
+            If regkey IsNot Nothing Then regkey.Close()
 
 
             '下記はインストーラーなど向けですので右クリックメニューにバッチファイルなどを追加したい方は
             'レジストリ関連を全て削除してお使いください。
             'インストーラーからユーザー権限で起動
             regkey = Registry.ClassesRoot.OpenSubKey("Msi.Package\shell\runasuser", True)
-            Registry.ClassesRoot.DeleteSubKeyTree("Msi.Package\shell\runasuser")
-            regkey.Close()
+            Registry.ClassesRoot.DeleteSubKeyTree("Msi.Package\shell\runasuser", False)
+            If regkey IsNot Nothing Then regkey.Close()
         End If
 
 
