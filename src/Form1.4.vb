@@ -342,11 +342,10 @@ Partial Public Class Form1
 			userfolder2.SetValue("", "ユーザーフォルダー(&0)")
 			userfolder2.Close()
 			Dim userfolder3 As RegistryKey = Registry.ClassesRoot.CreateSubKey("Directory\Background\shell\User Folder\Command")
-			' This is written as a plain String, not ExpandString, so no environment variable
-			' would be expanded and the Windows folder is spelled out as C:\Windows. The "/e,"
-			' switch followed by a "::{...}" argument opens a shell folder by its class ID rather
-			' than a file-system path.
-			userfolder3.SetValue("", "C:\Windows\explorer.exe /e,::{59031a47-3f72-44a7-89c5-5595fe6b30ee}")
+			' This is written as ExpandString, so %SystemRoot% names the Windows folder wherever
+			' Windows is installed. The "/e," switch followed by a "::{...}" argument opens a shell
+			' folder by its class ID rather than a file-system path.
+			userfolder3.SetValue("", "%SystemRoot%\explorer.exe /e,::{59031a47-3f72-44a7-89c5-5595fe6b30ee}", RegistryValueKind.ExpandString)
 			userfolder3.Close()
 
 		Else
