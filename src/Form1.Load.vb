@@ -36,16 +36,16 @@ Partial Public Class Form1
         '--------------
         ' サブキーを開く
         '--------------
-        Dim reg As RegistryKey
+        Dim shutdown As RegistryKey
         'HKEY_CLASSES_ROOT\Directory\Background\shell\Shutdown\command を開く
 
-        reg = Registry.ClassesRoot.OpenSubKey(
+        shutdown = Registry.ClassesRoot.OpenSubKey(
         "Directory\Background\shell\Shutdown\command", False)
 
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim shutdown As String = Nothing
+        Dim shutdown_Value As String = Nothing
 
 
         ' Every key in this method is opened with False as the second argument, so it is
@@ -53,9 +53,9 @@ Partial Public Class Form1
         ' reads the key's default value and returns Nothing when no such value exists. DirectCast
         ' only succeeds on a string: a value stored as another registry type, such as a DWORD,
         ' raises InvalidCastException and ends the rest of Load.
-        If reg IsNot Nothing Then
+        If shutdown IsNot Nothing Then
             '値の取得
-            shutdown = DirectCast(reg.GetValue(""), String)
+            shutdown_Value = DirectCast(shutdown.GetValue(""), String)
 
         End If
 
@@ -266,45 +266,45 @@ Partial Public Class Form1
 
         '************************************************************************
         'HKEY_CLASSES_ROOT\*\shellex\ContextMenuHandlers\{90AA3A4E-1CBA-4233-B8BB-535773D48449}
-        Dim add_to_zip_file As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim taskband_pin As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "*\shellex\ContextMenuHandlers\{90AA3A4E-1CBA-4233-B8BB-535773D48449}", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim add_to_zip_file_Value As String = Nothing
+        Dim taskband_pin_Value As String = Nothing
 
 
-        If add_to_zip_file IsNot Nothing Then
+        If taskband_pin IsNot Nothing Then
             '値の取得
-            add_to_zip_file_Value = DirectCast(add_to_zip_file.GetValue(""), String)
+            taskband_pin_Value = DirectCast(taskband_pin.GetValue(""), String)
         End If
 
 
         'HKEY_CLASSES_ROOT\*\shellex\ContextMenuHandlers\{a2a9545d-a0c2-42b4-9708-a0b2badd77c8}
-        Dim giveAccessPropSheet As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim start_menu_pin As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "*\shellex\ContextMenuHandlers\{a2a9545d-a0c2-42b4-9708-a0b2badd77c8}", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim giveAccessPropSheet_Value As String = Nothing
+        Dim start_menu_pin_Value As String = Nothing
 
-        If giveAccessPropSheet IsNot Nothing Then
+        If start_menu_pin IsNot Nothing Then
             '値の取得
-            giveAccessPropSheet_Value = DirectCast(giveAccessPropSheet.GetValue(""), String)
+            start_menu_pin_Value = DirectCast(start_menu_pin.GetValue(""), String)
         End If
 
 
         'HKEY_CLASSES_ROOT\AllFilesystemObjects\shellex\ContextMenuHandlers\CopyAsPathMenu
-        Dim CopyAll_ContextMenuHandlers As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim CopyAsPathMenu As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "AllFilesystemObjects\shellex\ContextMenuHandlers\CopyAsPathMenu", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim CopyAsPathMenu_Value2 As String = Nothing
+        Dim CopyAsPathMenu_Value As String = Nothing
 
-        If CopyAll_ContextMenuHandlers IsNot Nothing Then
+        If CopyAsPathMenu IsNot Nothing Then
             '値の取得
-            CopyAsPathMenu_Value2 = DirectCast(CopyAll_ContextMenuHandlers.GetValue(""), String)
+            CopyAsPathMenu_Value = DirectCast(CopyAsPathMenu.GetValue(""), String)
 
         End If
 
@@ -482,16 +482,16 @@ Partial Public Class Form1
 
         '******************************************************************************
         'Msi.Package\shell\runasuser
-        Dim runasuser_mis_pkg As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim runasuser_msi_pkg As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "Msi.Package\shell\runasuser", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim runasuser_mis_pkg_Value As String = Nothing
+        Dim runasuser_msi_pkg_Value As String = Nothing
 
-        If runasuser_mis_pkg IsNot Nothing Then
+        If runasuser_msi_pkg IsNot Nothing Then
             '値の取得
-            runasuser_mis_pkg_Value = DirectCast(runasuser_mis_pkg.GetValue(""), String)
+            runasuser_msi_pkg_Value = DirectCast(runasuser_msi_pkg.GetValue(""), String)
         End If
 
         '**************************************************************************************
@@ -573,78 +573,78 @@ Partial Public Class Form1
         '************************************************************************************************
         'EXEfile\shellex\ContextMenuHandlers\Compatibility
 
-        Dim Make_Captiblity_exe As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim Compatibility_exe As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "exefile\shellex\ContextMenuHandlers\Compatibility", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim Make_Captiblity_exe_value As String = Nothing
+        Dim Compatibility_exe_value As String = Nothing
 
 
-        If Make_Captiblity_exe IsNot Nothing Then
+        If Compatibility_exe IsNot Nothing Then
             '値の取得
-            Make_Captiblity_exe_value = DirectCast(Make_Captiblity_exe.GetValue(""), String)
+            Compatibility_exe_value = DirectCast(Compatibility_exe.GetValue(""), String)
         End If
         '**********************************************************
 
         'HKEY_CLASSES_ROOT\batfile\ShellEx\ContextMenuHandlers\Compatibility
-        Dim Make_Captiblity_bat As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim Compatibility_bat As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "batfile\ShellEx\ContextMenuHandlers\Compatibility", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim Make_Captiblity_bat_value As String = Nothing
+        Dim Compatibility_bat_value As String = Nothing
 
-        If Make_Captiblity_bat IsNot Nothing Then
+        If Compatibility_bat IsNot Nothing Then
             '値の取得
-            Make_Captiblity_bat_value = DirectCast(Make_Captiblity_bat.GetValue(""), String)
+            Compatibility_bat_value = DirectCast(Compatibility_bat.GetValue(""), String)
         End If
 
 
         '**********************************************************
         'HKEY_CLASSES_ROOT\cmdfile\ShellEx\ContextMenuHandlers\Compatibility
-        Dim Make_Captiblity_cmd As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim Compatibility_cmd As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "cmdfile\ShellEx\ContextMenuHandlers\Compatibility", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim Make_Captiblity_cmd_value As String = Nothing
+        Dim Compatibility_cmd_value As String = Nothing
 
 
-        If Make_Captiblity_cmd IsNot Nothing Then
+        If Compatibility_cmd IsNot Nothing Then
             '値の取得
-            Make_Captiblity_cmd_value = DirectCast(Make_Captiblity_cmd.GetValue(""), String)
+            Compatibility_cmd_value = DirectCast(Compatibility_cmd.GetValue(""), String)
         End If
 
 
         '**********************************************************
         'HKEY_CLASSES_ROOT\lnkfile\shellex\ContextMenuHandlers\Compatibility
-        Dim Make_Captiblity_lnk As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim Compatibility_lnk As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "lnkfile\shellex\ContextMenuHandlers\Compatibility", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim Make_Captiblity_lnk_value As String = Nothing
+        Dim Compatibility_lnk_value As String = Nothing
 
 
-        If Make_Captiblity_lnk IsNot Nothing Then
+        If Compatibility_lnk IsNot Nothing Then
             '値の取得
-            Make_Captiblity_lnk_value = DirectCast(Make_Captiblity_lnk.GetValue(""), String)
+            Compatibility_lnk_value = DirectCast(Compatibility_lnk.GetValue(""), String)
         End If
 
         '**********************************************************
 
         'HKEY_CLASSES_ROOT\Msi.Package\shellex\ContextMenuHandlers\Compatibility
-        Dim Make_Captiblity_Mis_Pkg As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim Compatibility_Msi_Pkg As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "Msi.Package\shellex\ContextMenuHandlers\Compatibility", False)
         '--------------
         ' サブキーの値を取得する
         '--------------
-        Dim Make_Captiblity_Mis_Pkg_value As String = Nothing
+        Dim Compatibility_Msi_Pkg_value As String = Nothing
 
-        If Make_Captiblity_Mis_Pkg IsNot Nothing Then
+        If Compatibility_Msi_Pkg IsNot Nothing Then
             '値の取得
-            Make_Captiblity_Mis_Pkg_value = DirectCast(Make_Captiblity_Mis_Pkg.GetValue(""), String)
+            Compatibility_Msi_Pkg_value = DirectCast(Compatibility_Msi_Pkg.GetValue(""), String)
         End If
 
         '************************************************************************************************
@@ -989,7 +989,7 @@ Partial Public Class Form1
 
 
         'HKEY_CLASSES_ROOT\AllFilesystemObjects\shell\selectall
-        Dim selectall_value As RegistryKey = Registry.ClassesRoot.OpenSubKey(
+        Dim selectall_shell As RegistryKey = Registry.ClassesRoot.OpenSubKey(
         "AllFilesystemObjects\shell\selectall", False)
         '--------------
         ' サブキーの値を取得する
@@ -997,29 +997,29 @@ Partial Public Class Form1
         Dim selectall_shell_value As String = Nothing
 
 
-        If selectall_value IsNot Nothing Then
+        If selectall_shell IsNot Nothing Then
             '値の取得
-            selectall_shell_value = DirectCast(selectall_value.GetValue(""), String)
+            selectall_shell_value = DirectCast(selectall_shell.GetValue(""), String)
         End If
 
 
         '--------------
         ' サブキーを閉じる
         '--------------
-        For Each subKey As RegistryKey In {reg, restart, logoff, lock, hibernate, open_with,
+        For Each subKey As RegistryKey In {shutdown, restart, logoff, lock, hibernate, open_with,
             sharing_file, sharing_drive, sharing_folder, security, security_dir, library,
-            sendto_all_file, add_to_zip_file, giveAccessPropSheet, CopyAll_ContextMenuHandlers,
+            sendto_all_file, taskband_pin, start_menu_pin, CopyAsPathMenu,
             opennewprocess, opennewwindow, shellex_New, cmd_Directory_shell,
             cmd_Directory_Background_shell, cmd_Drive_shell, OpenContainingFolderMenu,
             runasuser_batfile, runasuser_cmdfile, runasuser_exefile, runasuser_mscfile,
-            runasuser_mis_pkg, runas_bat, runas_exe, runas_cmd, runas_cpl, runas_msc,
-            Make_Captiblity_exe, Make_Captiblity_bat, Make_Captiblity_cmd, Make_Captiblity_lnk,
-            Make_Captiblity_Mis_Pkg, desktop_bmp, desktop_dib, desktop_gif, desktop_jfif,
+            runasuser_msi_pkg, runas_bat, runas_exe, runas_cmd, runas_cpl, runas_msc,
+            Compatibility_exe, Compatibility_bat, Compatibility_cmd, Compatibility_lnk,
+            Compatibility_Msi_Pkg, desktop_bmp, desktop_dib, desktop_gif, desktop_jfif,
             desktop_jpe, desktop_jpeg, desktop_jpg, desktop_png, desktop_tif, desktop_tiff,
             desktop_wdp, TrashCan, UserFolder, CopyTo, MoveTo, Library_ms, Folder_ShellNew,
             shortcut_ShellNew, contact_ShellNew, briefcase_ShellNew, jntfile_ShellNew,
             TXTfile_ShellNew, BMPfile_ShellNew, ZipFolder_shellNew, Moveup_shell, Copyup_shell,
-            selectall_value}
+            selectall_shell}
             If subKey IsNot Nothing Then subKey.Close()
         Next
 
@@ -1027,10 +1027,10 @@ Partial Public Class Form1
         ' or value is absent, the box keeps whatever the designer or an earlier block gave it. The
         ' existence checks for CheckBox8 and for CheckBox27 to CheckBox35 are different: they set
         ' the box either way.
-        If shutdown IsNot Nothing Then
+        If shutdown_Value IsNot Nothing Then
             ' The command must match this text exactly, including the "-t 00" timeout. A command
             ' that differs only in spacing or timeout leaves the box unticked.
-            If shutdown = "shutdown.exe -s -t 00" Then
+            If shutdown_Value = "shutdown.exe -s -t 00" Then
                 CheckBox1.Checked = True
             Else
                 CheckBox1.Checked = False
@@ -1132,10 +1132,10 @@ Partial Public Class Form1
             End If
         End If
 
-        If add_to_zip_file_Value IsNot Nothing Then
+        If taskband_pin_Value IsNot Nothing Then
             ' These two handler keys are matched on plain text in their default value, not on an
             ' identifier like the keys around them.
-            If add_to_zip_file_Value = "Taskband Pin" Then
+            If taskband_pin_Value = "Taskband Pin" Then
                 CheckBox11.Checked = True
             Else
                 CheckBox11.Checked = False
@@ -1143,8 +1143,8 @@ Partial Public Class Form1
         End If
 
 
-        If giveAccessPropSheet_Value IsNot Nothing Then
-            If giveAccessPropSheet_Value = "Start Menu Pin" Then
+        If start_menu_pin_Value IsNot Nothing Then
+            If start_menu_pin_Value = "Start Menu Pin" Then
                 CheckBox12.Checked = True
             Else
                 CheckBox12.Checked = False
@@ -1152,8 +1152,8 @@ Partial Public Class Form1
         End If
 
 
-        If CopyAsPathMenu_Value2 IsNot Nothing Then
-            If CopyAsPathMenu_Value2 = "{f3d06e7c-1e45-4a26-847e-f9fcdee59be0}" Then
+        If CopyAsPathMenu_Value IsNot Nothing Then
+            If CopyAsPathMenu_Value = "{f3d06e7c-1e45-4a26-847e-f9fcdee59be0}" Then
                 CheckBox13.Checked = True
             Else
                 CheckBox13.Checked = False
@@ -1263,8 +1263,8 @@ Partial Public Class Form1
             End If
         End If
 
-        If runasuser_mis_pkg_Value IsNot Nothing Then
-            If runasuser_mis_pkg_Value = "@shell32.dll,-50944" Then
+        If runasuser_msi_pkg_Value IsNot Nothing Then
+            If runasuser_msi_pkg_Value = "@shell32.dll,-50944" Then
                 CheckBox19.Checked = True
             Else
                 CheckBox19.Checked = False
@@ -1319,40 +1319,40 @@ Partial Public Class Form1
 
         ' CheckBox21 is set from five Compatibility keys in the order exe, bat, cmd, lnk,
         ' Msi.Package. Only the last one present determines the final state.
-        If Make_Captiblity_exe_value IsNot Nothing Then
-            If Make_Captiblity_exe_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
+        If Compatibility_exe_value IsNot Nothing Then
+            If Compatibility_exe_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
                 CheckBox21.Checked = True
             Else
                 CheckBox21.Checked = False
             End If
         End If
 
-        If Make_Captiblity_bat_value IsNot Nothing Then
-            If Make_Captiblity_bat_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
+        If Compatibility_bat_value IsNot Nothing Then
+            If Compatibility_bat_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
                 CheckBox21.Checked = True
             Else
                 CheckBox21.Checked = False
             End If
         End If
 
-        If Make_Captiblity_cmd_value IsNot Nothing Then
-            If Make_Captiblity_cmd_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
+        If Compatibility_cmd_value IsNot Nothing Then
+            If Compatibility_cmd_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
                 CheckBox21.Checked = True
             Else
                 CheckBox21.Checked = False
             End If
         End If
 
-        If Make_Captiblity_lnk_value IsNot Nothing Then
-            If Make_Captiblity_lnk_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
+        If Compatibility_lnk_value IsNot Nothing Then
+            If Compatibility_lnk_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
                 CheckBox21.Checked = True
             Else
                 CheckBox21.Checked = False
             End If
         End If
 
-        If Make_Captiblity_Mis_Pkg_value IsNot Nothing Then
-            If Make_Captiblity_Mis_Pkg_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
+        If Compatibility_Msi_Pkg_value IsNot Nothing Then
+            If Compatibility_Msi_Pkg_value = "{1d27f844-3a1f-4410-85ac-14651078412d}" Then
                 CheckBox21.Checked = True
             Else
                 CheckBox21.Checked = False
