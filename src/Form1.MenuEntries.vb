@@ -381,9 +381,9 @@ Partial Public Class Form1
 		If CheckBox26.Checked = True Then
 			' This has the same layout as CopyTo. The CLSID differs from the CopyTo one in a
 			' single digit (...630 there, ...631 here), so the two are easy to swap by mistake.
-			Dim copyto As RegistryKey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\MoveTo")
-			copyto.SetValue("", "{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
-			copyto.Close()
+			Dim moveto As RegistryKey = Registry.ClassesRoot.CreateSubKey("AllFilesystemObjects\shellex\ContextMenuHandlers\MoveTo")
+			moveto.SetValue("", "{C2FBB631-2971-11D1-A18C-00C04FD75D13}")
+			moveto.Close()
 		Else
 			' This mirrors the CopyTo branch: it removes only MoveTo and throws if that key is
 			' absent.
